@@ -39,7 +39,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control60 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control60.TemplateControl = Me
-        control60.SetAttribute("type", "hidden")
+        CType(control60, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control60.ID = "hidPHQOH"
         AddHandler control60.DataBinding, AddressOf Me.__DataBinding__control60
         Return control60
@@ -92,7 +92,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control62 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control62.TemplateControl = Me
-        control62.SetAttribute("type", "hidden")
+        CType(control62, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control62.ID = "hidQOH"
         AddHandler control62.DataBinding, AddressOf Me.__DataBinding__control62
         Return control62
@@ -136,7 +136,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control64 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control64.TemplateControl = Me
-        control64.SetAttribute("type", "hidden")
+        CType(control64, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control64.ID = "hidREORDER"
         AddHandler control64.DataBinding, AddressOf Me.__DataBinding__control64
         Return control64
@@ -183,11 +183,11 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control66 As New System.Web.UI.HtmlControls.HtmlInputText
 
         control66.TemplateControl = Me
-        control66.SetAttribute("type", "text")
+        CType(control66, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         control66.ID = "txtmanual"
-        control66.SetAttribute("style", "text-align: right; width: 6.1em;")
+        CType(control66, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right; width: 6.1em;")
         control66.MaxLength = 11
-        control66.SetAttribute("onkeypress", "return numOnly(event);")
+        CType(control66, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event);")
         AddHandler control66.DataBinding, AddressOf Me.__DataBinding__control66
         Return control66
     End Function
@@ -208,7 +208,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control67 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control67.TemplateControl = Me
-        control67.SetAttribute("type", "hidden")
+        CType(control67, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control67.ID = "hidmanual"
         AddHandler control67.DataBinding, AddressOf Me.__DataBinding__control67
         Return control67
@@ -250,11 +250,11 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control69 As New System.Web.UI.HtmlControls.HtmlInputText
 
         control69.TemplateControl = Me
-        control69.SetAttribute("type", "text")
+        CType(control69, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         control69.ID = "txtFree"
-        control69.SetAttribute("style", "text-align: right; width: 6.1em;")
+        CType(control69, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right; width: 6.1em;")
         control69.MaxLength = 11
-        control69.SetAttribute("onkeypress", "return numOnly(event);")
+        CType(control69, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event);")
         AddHandler control69.DataBinding, AddressOf Me.__DataBinding__control69
         Return control69
     End Function
@@ -272,7 +272,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control70 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control70.TemplateControl = Me
-        control70.SetAttribute("type", "hidden")
+        CType(control70, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control70.ID = "hidfree"
         AddHandler control70.DataBinding, AddressOf Me.__DataBinding__control70
         Return control70
@@ -313,11 +313,11 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control72 As New System.Web.UI.HtmlControls.HtmlInputText
 
         control72.TemplateControl = Me
-        control72.SetAttribute("type", "text")
+        CType(control72, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         control72.ID = "txtrate"
-        control72.SetAttribute("style", "text-align: right; width: 10em;")
+        CType(control72, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right; width: 10em;")
         control72.MaxLength = 18
-        control72.SetAttribute("onkeypress", "return numOnly(event);")
+        CType(control72, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event);")
         AddHandler control72.DataBinding, AddressOf Me.__DataBinding__control72
         Return control72
     End Function
@@ -336,7 +336,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control73 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control73.TemplateControl = Me
-        control73.SetAttribute("type", "hidden")
+        CType(control73, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control73.ID = "hidrate"
         AddHandler control73.DataBinding, AddressOf Me.__DataBinding__control73
         Return control73
@@ -441,7 +441,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control77 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control77.TemplateControl = Me
-        control77.SetAttribute("type", "hidden")
+        CType(control77, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control77.ID = "hidEdit"
         AddHandler control77.DataBinding, AddressOf Me.__DataBinding__control77
         Return control77
@@ -466,7 +466,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim control78 As New System.Web.UI.HtmlControls.HtmlInputHidden
 
         control78.TemplateControl = Me
-        control78.SetAttribute("type", "hidden")
+        CType(control78, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         control78.ID = "hidRemove"
         AddHandler control78.DataBinding, AddressOf Me.__DataBinding__control78
         Return control78

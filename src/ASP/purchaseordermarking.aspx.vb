@@ -6,21 +6,6 @@ Namespace ASP
 Partial Public Class pharmacystore_purchaseordermarking_aspx
 	Inherits Global.PharmacyStore_PurchaseOrderMarking
 
-	'''<summary>
-	'''rptList control.
-	'''</summary>
-	Protected WithEvents rptList As Global.System.Web.UI.WebControls.Repeater
-
-	'''<summary>
-	'''divpurchasemain control.
-	'''</summary>
-	Protected WithEvents divpurchasemain As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-	'''<summary>
-	'''hdnMode control.
-	'''</summary>
-	Protected WithEvents hdnMode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
 	''' <summary>
 	''' This runs only inside a repeater item. The cast of BindingContainer to RepeaterItem throws
 	''' if this handler is attached anywhere else. The hidden field holds the supplier code for this
