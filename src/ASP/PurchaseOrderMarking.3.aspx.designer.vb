@@ -62,6 +62,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
     <DebuggerNonUserCode()>
     Private Sub __BuildControlTree(ByVal __ctrl As pharmacystore_purchaseordermarking_aspx)
         InitializeCulture()
+        __ctrl.EnableEventValidation = False
         Dim head As Global.System.Web.UI.HtmlControls.HtmlHead
         Dim form As Global.System.Web.UI.HtmlControls.HtmlForm
         Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl

@@ -159,7 +159,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim row As New HtmlGenericControl("tr")
         row.TemplateControl = Me
         row.Attributes("class") = "TableData"
-        Dim cell As HtmlGenericControl
+        Dim cell As New HtmlGenericControl("td")
+        cell.Attributes("colspan") = "2"
+        row.Controls.Add(cell)
         For Each id As String In New String() {"txtmcc_alias", "txtitc_desc", "txtor_Date", "txtORN_PHQOH", "txtORN_QOH", "txtORN_REORDER", "txtORN_MANUAL", "txtORN_FREE", "txtpdN_RATE"}
             cell = New HtmlGenericControl("td")
             Dim box As New TextBox()
