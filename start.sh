@@ -21,7 +21,7 @@ su postgres -c "psql -q -tc \"SELECT 1 FROM pg_roles WHERE rolname = 'pharmacy'\
 su postgres -c "psql -q -tc \"SELECT 1 FROM pg_database WHERE datname = 'pharmacy'\"" | grep -q 1 ||
     su postgres -c "createdb -O pharmacy pharmacy"
 for sql in db/schema.sql db/sample.sql; do
-    PGPASSWORD=pharmacy psql -q -h 127.0.0.1 -U pharmacy -d pharmacy -v ON_ERROR_STOP=1 -f "$sql"
+    PGPASSWORD=pharmacy PGOPTIONS="--client-min-messages=warning" psql -q -h 127.0.0.1 -U pharmacy -d pharmacy -v ON_ERROR_STOP=1 -f "$sql"
 done
 
 # The host: mono-fastcgi-server4 behind nginx (stands in for IIS).

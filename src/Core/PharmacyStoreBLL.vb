@@ -17,7 +17,7 @@ Namespace Cylaza.Mediware.CAS.Core
 
         ''' <summary>The suppliers with pending items in the store, with the value of those items and the validity date of a new order.</summary>
         Public Function LoadSupplierDetailsforMarking(ByVal storeCounter As String) As DataTable
-            Return GetTable("SELECT s.su_code, s.suc_name, SUM(p.orn_manual * p.pdn_rate) AS amt," &
+            Return GetTable("SELECT s.su_code, s.suc_name, ROUND(SUM(p.orn_manual * p.pdn_rate), 2) AS amt," &
                             " to_char(current_date + COALESCE(sp.povaliditydays, 0), 'DD/MM/YYYY') AS pod_validupto" &
                             " FROM pending_item p JOIN supplier s ON s.su_code = p.su_code" &
                             " LEFT JOIN store_parameter sp ON sp.st_code = p.st_code" &
