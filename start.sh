@@ -15,7 +15,7 @@ mkdir -p "$RUN_DIR" src/App_Data
 # PostgreSQL: start the cluster, create the role and the database when missing, load the schema.
 PG_VERSION=$(ls /etc/postgresql | sort -n | tail -1)
 pg_ctlcluster "$PG_VERSION" main start 2>/dev/null || true
-until su postgres -c "pg_isready -q -h 127.0.0.1"; do sleep 0.5; done
+for i in $(seq 60); do su postgres -c "pg_isready -q -h 127.0.0.1" && break; sleep 0.5; done
 su postgres -c "psql -q -tc \"SELECT 1 FROM pg_roles WHERE rolname = 'pharmacy'\"" | grep -q 1 ||
     su postgres -c "psql -q -c \"CREATE ROLE pharmacy LOGIN PASSWORD 'pharmacy'\""
 su postgres -c "psql -q -tc \"SELECT 1 FROM pg_database WHERE datname = 'pharmacy'\"" | grep -q 1 ||
