@@ -283,7 +283,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
     ''' One text field of the purchase order details popup.
     ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControlPopupText(ByVal id As String, ByVal placeholder As String, ByVal size As String) As HtmlInputText
+    Private Function __BuildControlPopupText(ByVal id As String, ByVal placeholder As String, ByVal size As Integer) As HtmlInputText
         Dim ctrl As New HtmlInputText()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -293,7 +293,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("spellcheck", "false")
         CType(ctrl, IAttributeAccessor).SetAttribute("placeholder", placeholder)
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "text-align: left; padding-right: 2px; width: 90%;")
-        ctrl.Size = CInt(size)
+        ctrl.Size = size
         Return ctrl
     End Function
 
@@ -311,10 +311,10 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 45%;" & vbCrLf & "        display: none; overflow: hidden; position: absolute; z-index: 999; top: 20%;" & vbCrLf & "        left: 20%; background-color: #F5F5F5;")
         Dim rowStart As String = vbCrLf & "                <tr>" & vbCrLf & "                    <td style=""text-align: center;"" colspan=""2"">" & vbCrLf & "                        "
         Dim rowEnd As String = vbCrLf & "                    </td>" & vbCrLf & "                </tr>"
-        Me.txtdelivery = Me.__BuildControlPopupText("txtdelivery", "Delivery", "60")
+        Me.txtdelivery = Me.__BuildControlPopupText("txtdelivery", "Delivery", 60)
         Me.txtdelivery.Value = "IMMEDIATE"
-        Me.txtdate = Me.__BuildControlPopupText("txtdate", "Delivery Date", "15")
-        Me.txtpayment = Me.__BuildControlPopupText("txtpayment", "Payment", "60")
+        Me.txtdate = Me.__BuildControlPopupText("txtdate", "Delivery Date", 15)
+        Me.txtpayment = Me.__BuildControlPopupText("txtpayment", "Payment", 60)
         Me.txtremarks = New HtmlTextArea()
         Me.txtremarks.TemplateControl = Me
         Me.txtremarks.ID = "txtremarks"
@@ -327,7 +327,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         CType(Me.txtremarks, IAttributeAccessor).SetAttribute("class", "Dictionary")
         CType(Me.txtremarks, IAttributeAccessor).SetAttribute("placeholder", "Remarks")
         CType(Me.txtremarks, IAttributeAccessor).SetAttribute("style", "width: 90%; margin-top: 5px;")
-        Me.txtdispatch = Me.__BuildControlPopupText("txtdispatch", "Dispatch", "60")
+        Me.txtdispatch = Me.__BuildControlPopupText("txtdispatch", "Dispatch", 60)
         Me.cmdSave = New HtmlInputButton()
         Me.cmdSave.TemplateControl = Me
         CType(Me.cmdSave, IAttributeAccessor).SetAttribute("type", "button")
