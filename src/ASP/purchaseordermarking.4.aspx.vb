@@ -168,7 +168,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
             box.TemplateControl = Me
             box.ID = id
             CType(box, IAttributeAccessor).SetAttribute("style", "width: 90%;")
-            CType(box, IAttributeAccessor).SetAttribute("onkeypress", If(id.StartsWith("txtORN") OrElse id = "txtpdN_RATE", "return numOnly(event);", "return true;"))
+            If id.StartsWith("txtORN") OrElse id = "txtpdN_RATE" Then CType(box, IAttributeAccessor).SetAttribute("onkeypress", "return numOnly(event);")
             cell.Controls.Add(box)
             row.Controls.Add(cell)
         Next
