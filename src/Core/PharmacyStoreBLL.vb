@@ -45,7 +45,8 @@ Namespace Cylaza.Mediware.CAS.Core
         End Function
 
         ''' <summary>Makes a purchase order of each master with the marked items of its supplier; those items leave the
-        ''' pending list. Returns the new orders' codes, "" when nothing was saved.</summary>
+        ''' pending list. Payment, remark and dispatch come with each quote doubled, as for a quoted SQL literal, and are stored
+        ''' as typed. Returns the new orders' codes, "" when nothing was saved.</summary>
         Public Function SavePurchaseOrderMarking(ByVal purchase As PurchaseOrderMarkingDTO) As String
             Dim codes As New List(Of String)
             Using connection As NpgsqlConnection = OpenConnection()
@@ -59,7 +60,8 @@ Namespace Cylaza.Mediware.CAS.Core
                             " VALUES (@code, @su, @st, @mh, @us, @delivery, @edd, @payment, @remark, @dispatch, @amount, @validupto)",
                             "code", code, "su", master.SU_CODE, "st", master.ST_CODE, "mh", master.MH_CODE, "us", master.US_CODE,
                             "delivery", master.POC_DELIVERY, "edd", If(master.POD_EDD = Nothing, Nothing, CObj(master.POD_EDD)),
-                            "payment", master.POC_PAYMENT, "remark", master.POC_REMARK, "dispatch", master.POC_DISPATCH,
+                            "payment", master.POC_PAYMENT.Replace("''", "'"), "remark", master.POC_REMARK.Replace("''", "'"),
+                            "dispatch", master.POC_DISPATCH.Replace("''", "'"),
                             "amount", master.PON_AMOUNT, "validupto", master.POD_VALIDUPTO).ExecuteNonQuery()
                         For Each item As EditEntrylistDTO In items
                             CreateCommand(connection, transaction,

@@ -95,11 +95,11 @@ Public Class JobTests
         page.Post(Plus(Marked(0), "__EVENTTARGET", "cmdSavenew",
                        PageSession.RowField(Suppliers, 0, "hiddelivery"), "BY VAN",
                        PageSession.RowField(Suppliers, 0, "hiddeldate"), "24/12/2026",
-                       PageSession.RowField(Suppliers, 0, "hidpayment"), "30 DAYS",
+                       PageSession.RowField(Suppliers, 0, "hidpayment"), "30 DAYS' CREDIT",
                        PageSession.RowField(Suppliers, 0, "hidremark"), "rush",
                        PageSession.RowField(Suppliers, 0, "hiddespatch"), "courier"))
 
-        Assert.Equal("BY VAN|2026-12-24|30 DAYS|rush|courier", data.Scalar(
+        Assert.Equal("BY VAN|2026-12-24|30 DAYS' CREDIT|rush|courier", data.Scalar(
             "SELECT poc_delivery || '|' || pod_edd || '|' || poc_payment || '|' || poc_remark || '|' || poc_dispatch FROM purchase_order WHERE su_code = @p0", supplier))
     End Sub
 
