@@ -542,7 +542,7 @@ Partial Class PharmacyStore_PurchaseOrderMarking
             Next
             rptInnerDatapur = Nothing
 
-            If hdn_itemlimit.Value > 0 Then
+            If Val(hdn_itemlimit.Value) > 0 Then
                 Dim rptInnerDatalim As System.Web.UI.WebControls.Repeater = RptPurchase
                 For k As Integer = 0 To RptPurchase.Items.Count - 1
                     If CType(rptInnerDatalim.Items(k).FindControl("chkSelect"), CheckBox).Checked Then
@@ -696,6 +696,7 @@ Partial Class PharmacyStore_PurchaseOrderMarking
             End If
         Catch ex As Exception
             GenFUN.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to Save Purchase Order.');")
         Finally
             RunScript("$('#cmdSavenew').removeAttr('disabled');", True)
         End Try
@@ -825,6 +826,7 @@ Partial Class PharmacyStore_PurchaseOrderMarking
             End If
         Catch ex As Exception
             genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to Update Purchase Details.');")
         End Try
 
     End Sub
@@ -929,7 +931,7 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                 drow("Remarks") = hidCancelRemarks.Value
             Else
                 drow("RemoveMode") = CType(rptInnerData.Items(J).FindControl("hidRemove"), Web.UI.HtmlControls.HtmlInputHidden).Value
-                drow("Remarks") = hidCancelRemarks.Value
+                drow("Remarks") = CType(rptInnerData.Items(J).FindControl("hidCanRemarks"), Web.UI.HtmlControls.HtmlInputHidden).Value
             End If
 
             dt.Rows.Add(drow)

@@ -446,7 +446,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         target.SetDataBoundString(0, System.Convert.ToString(Container.DataItem("su_code"), System.Globalization.CultureInfo.CurrentCulture))
         target.SetDataBoundString(1, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, System.Convert.ToString(Container.DataItem("suc_name"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(2, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(Container.DataItem("suc_name"), System.Globalization.CultureInfo.CurrentCulture)))
         target.SetDataBoundString(3, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
@@ -471,7 +471,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td class=""highlightTR"" style=""text-align: left; font-size: 12px; height: 20px; width: 2em;" & vbCrLf & "                                    padding-right: 0.3em;"" data-slno='")
         __ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
-        __ctrl.SetStaticString(2, vbCrLf & "                                </td>" & vbCrLf & "                                <td class=""highlightTR"" class=""tdsupp"" style=""text-align: left; font-size: 12px;" & vbCrLf & "                                    height: 20px;"" data-supplier='")
+        __ctrl.SetStaticString(2, vbCrLf & "                                </td>" & vbCrLf & "                                <td class=""highlightTR tdsupp"" style=""text-align: left; font-size: 12px;" & vbCrLf & "                                    height: 20px;"" data-supplier='")
         __ctrl.SetStaticString(3, "' data-sucode='")
         __ctrl.SetStaticString(4, "'" & vbCrLf & "                                    data-slno='")
         __ctrl.SetStaticString(5, "'>" & vbCrLf & "                                    ")
@@ -486,10 +486,10 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         target.SetDataBoundString(0, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
         target.SetDataBoundString(1, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, System.Convert.ToString(Container.DataItem("suc_name"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(2, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(Container.DataItem("suc_name"), System.Globalization.CultureInfo.CurrentCulture)))
         target.SetDataBoundString(3, System.Convert.ToString(Container.DataItem("su_code"), System.Globalization.CultureInfo.CurrentCulture))
         target.SetDataBoundString(4, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(5, System.Convert.ToString(StrConv(CStr(Container.DataItem("suc_name")), VbStrConv.ProperCase, 0), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(5, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(StrConv(CStr(Container.DataItem("suc_name")), VbStrConv.ProperCase, 0), System.Globalization.CultureInfo.CurrentCulture)))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>

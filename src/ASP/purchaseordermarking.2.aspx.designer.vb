@@ -50,9 +50,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         __ctrl = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         __ctrl.SetDataBoundString(0, Convert.ToString(Container.DataItem("mcc_alias"), System.Globalization.CultureInfo.CurrentCulture))
-        __ctrl.SetDataBoundString(1, Convert.ToString(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase), System.Globalization.CultureInfo.CurrentCulture))
+        __ctrl.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(Convert.ToString(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase), System.Globalization.CultureInfo.CurrentCulture)))
         __ctrl.SetDataBoundString(2, Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        __ctrl.SetDataBoundString(3, Convert.ToString(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase), System.Globalization.CultureInfo.CurrentCulture))
+        __ctrl.SetDataBoundString(3, System.Web.HttpUtility.HtmlEncode(Convert.ToString(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase), System.Globalization.CultureInfo.CurrentCulture)))
     End Sub
 
     '''<summary>

@@ -410,8 +410,8 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
                 "g src=""../Img/ViewRecord.png"" alt="""" title=""View Last purchases"" id=""btnview1""" + _
                 ControlChars.NewLine + "                                        style=""float: left; c" + _
                 "ursor: default; display: none;"" data-itcode='")
-        ' The medicine description goes inside a single-quoted attribute, next to the item code,
-        ' on the view-purchases image. The image renders with display: none, so it stays hidden
+        ' The medicine description goes, HTML-encoded, inside a single-quoted attribute, next to the
+        ' item code, on the view-purchases image. The image renders with display: none, so it stays hidden
         ' until script shows it.
         control76.SetStaticString(2, "'" + ControlChars.NewLine + "                                        data-medicine='")
         control76.SetStaticString(3, "'>" + ControlChars.NewLine + "                                </td>" + _
@@ -431,7 +431,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         ' Slots 1 and 2 hold IT_CODE and itc_desc in the same order as the data-itcode and
         ' data-medicine attributes in the fixed text. Swapping them would swap the attributes.
         target.SetDataBoundString(1, System.Convert.ToString(Container.DataItem("IT_CODE"), System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, System.Convert.ToString(Container.DataItem("itc_desc"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(2, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(Container.DataItem("itc_desc"), System.Globalization.CultureInfo.CurrentCulture)))
         ' Slot 3 is the row number for the edit cell's data-slno, so the view cell and edit cell
         ' of one row share the same number.
         target.SetDataBoundString(3, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))

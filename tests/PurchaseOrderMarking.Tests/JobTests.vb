@@ -47,16 +47,16 @@ Public Class JobTests
     Public Sub PickSupplier_ShowsThatSuppliersItems()
         Dim data As New StoreData()
         Dim first As String = data.AddSupplier("A")
-        Dim second As String = data.AddSupplier("B")
+        Dim second As String = data.AddSupplier("B D'SOUZA")
         Dim firstItem As String = data.AddItem("FIRST ITEM")
         Dim secondItem As String = data.AddItem("SECOND ITEM")
         data.AddPending(first, firstItem)
         data.AddPending(second, secondItem)
         Dim page As PageSession = data.SignIn()
 
-        page.Post("__EVENTTARGET", "btndisp", "hdnslno", second, "hidsupplier", data.SupplierName(second))
+        page.Post("__EVENTTARGET", "btndisp", "hdnslno", second, "hidsupplier", page.TagAttribute("data-sucode", second, "data-supplier"))
 
-        Assert.Contains("Purchases of Supplier(" & data.SupplierName(second) & ")", page.Html)
+        Assert.Contains("Purchases of Supplier(" & WebUtility.HtmlEncode(data.SupplierName(second)) & ")", page.Html)
         Assert.Equal(secondItem, page.Fields(PageSession.RowField(Rows, 0, "hiditcode")))
         Assert.DoesNotContain(firstItem, page.Html)
     End Sub
@@ -65,16 +65,16 @@ Public Class JobTests
     Public Sub LastPurchases_ShowsTheNewestThreeInThePopup()
         Dim data As New StoreData()
         Dim supplier As String = data.AddSupplier("A")
-        Dim item As String = data.AddItem("VIEWED ITEM")
+        Dim item As String = data.AddItem("CHILDREN'S SYRUP")
         data.AddPending(supplier, item)
         For day As Integer = 1 To 4
             data.AddPurchase(data.Store & "D" & day, New Date(2026, 11, day), supplier, item)
         Next
         Dim page As PageSession = data.SignIn()
 
-        page.Post("__EVENTTARGET", "btndisppurch", "hiditcode", item, "hidmedicide", "VIEWED ITEM")
+        page.Post("__EVENTTARGET", "btndisppurch", "hiditcode", item, "hidmedicide", page.TagAttribute("data-itcode", item, "data-medicine"))
 
-        Assert.Contains("showLastPurchaseDialog('Last Three Purchases of Item(VIEWED ITEM)')", page.Html)
+        Assert.Contains("showLastPurchaseDialog('Last Three Purchases of Item(CHILDREN\u0027S SYRUP " & item & ")')", page.Html)
         Assert.True(page.Html.IndexOf(data.Store & "D4") < page.Html.IndexOf(data.Store & "D3"))
         Assert.Contains(data.Store & "D2", page.Html)
         Assert.DoesNotContain(data.Store & "D1", page.Html)
@@ -128,14 +128,17 @@ Public Class JobTests
         Dim supplier As String = data.AddSupplier("A")
         Dim kept As Integer = data.AddPending(supplier, data.AddItem("KEPT"))
         Dim removed As Integer = data.AddPending(supplier, data.AddItem("REMOVED"))
+        Dim alsoRemoved As Integer = data.AddPending(supplier, data.AddItem("EXPIRED"))
         Dim page As PageSession = data.SignIn()
 
         page.Post("__EVENTTARGET", "btnDelete", "hidDeleteRow", "2", "hidCancelRemarks", "damaged")
         Assert.DoesNotContain("REMOVED", page.Html)
+        page.Post("__EVENTTARGET", "btnDelete", "hidDeleteRow", "3", "hidCancelRemarks", "expired")
         page.Post("__EVENTTARGET", "btnUpdate")
 
         Assert.Contains("Data updated Successfully", page.Html)
         Assert.Equal("C damaged", data.Scalar("SELECT status || ' ' || cancel_remarks FROM pending_item WHERE inc_slno = @p0", removed))
+        Assert.Equal("C expired", data.Scalar("SELECT status || ' ' || cancel_remarks FROM pending_item WHERE inc_slno = @p0", alsoRemoved))
         Assert.Equal("P", data.Scalar("SELECT status FROM pending_item WHERE inc_slno = @p0", kept))
     End Sub
 
@@ -170,7 +173,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Failure_IsWrittenToTheLogFile()
+    Public Sub Failure_IsWrittenToTheLogFileAndShown()
         Dim data As New StoreData()
         data.AddPending(data.AddSupplier("A"), data.AddItem("ITEM"))
         Dim page As PageSession = data.SignIn()
@@ -181,6 +184,11 @@ Public Class JobTests
 
         Dim written As String = File.ReadAllText(log).Substring(CInt(before))
         Assert.Contains("Method : btnUpdate_ServerClick , Exception: Invalid ORN date", written)
+        Assert.Contains("ShowError('Error','Failed to Update Purchase Details.')", page.Html)
+
+        page.Post(Plus(Marked(0), "__EVENTTARGET", "cmdSavenew", PageSession.RowField(Suppliers, 0, "hdnvalidupto"), data.Store))
+        Assert.Contains("ShowError('Error','Failed to Save Purchase Order.')", page.Html)
+        Assert.Equal(0, data.OrderCount())
     End Sub
 
 End Class

@@ -62,6 +62,11 @@ Public Class PageSession
         Next
     End Sub
 
+    ''' <summary>An attribute of the tag that holds key='value', as the page's script reads it.</summary>
+    Public Function TagAttribute(ByVal key As String, ByVal value As String, ByVal name As String) As String
+        Return WebUtility.HtmlDecode(Regex.Match(Html, key & "='" & value & "'[^>]*" & name & "='([^']*)'").Groups(1).Value)
+    End Function
+
     ''' <summary>The name of a control in a row of rptList or RptPurchase (row 0 is the first item).</summary>
     Public Shared Function RowField(ByVal list As String, ByVal row As Integer, ByVal id As String) As String
         Return list & "$ctl" & (row + 1).ToString("00") & "$" & id

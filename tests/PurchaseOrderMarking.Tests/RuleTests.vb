@@ -68,7 +68,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub Save_WithMoreItemsThanTheStoresLimitIsRefused()
+    Public Sub Save_WithMoreItemsThanTheStoresLimitIsRefusedAndWithNoLimitGoesAhead()
         Dim data As New StoreData(itemLimit:=1)
         Dim supplier As String = data.AddSupplier("A")
         data.AddPending(supplier, data.AddItem("FIRST"))
@@ -79,6 +79,13 @@ Public Class RuleTests
 
         Assert.Contains("Number of item under the supplier exceeds the limit of 1.", page.Html)
         Assert.Equal(0, data.OrderCount())
+
+        data.Execute("UPDATE store_parameter SET polimit = NULL WHERE st_code = @p0", data.Store)
+        page = data.SignIn()
+        page.Post("__EVENTTARGET", "cmdSavenew", SupplierMark, "on", ItemMark(0), "on", ItemMark(1), "on")
+
+        Assert.Contains("Saved Successfully", page.Html)
+        Assert.Equal(1, data.OrderCount())
     End Sub
 
     <Fact>
