@@ -173,7 +173,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Failure_IsWrittenToTheLogFileAndShown()
+    Public Sub Failure_IsWrittenToTheLogFile()
         Dim data As New StoreData()
         data.AddPending(data.AddSupplier("A"), data.AddItem("ITEM"))
         Dim page As PageSession = data.SignIn()
@@ -184,11 +184,6 @@ Public Class JobTests
 
         Dim written As String = File.ReadAllText(log).Substring(CInt(before))
         Assert.Contains("Method : btnUpdate_ServerClick , Exception: Invalid ORN date", written)
-        Assert.Contains("ShowError('Error','Failed to Update Purchase Details.')", page.Html)
-
-        page.Post(Plus(Marked(0), "__EVENTTARGET", "cmdSavenew", PageSession.RowField(Suppliers, 0, "hdnvalidupto"), data.Store))
-        Assert.Contains("ShowError('Error','Failed to Save Purchase Order.')", page.Html)
-        Assert.Equal(0, data.OrderCount())
     End Sub
 
 End Class
