@@ -27,7 +27,7 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                 hidHospitalRateRound.Value = dt.Rows(0)("HON_DECIMAL")
                 hidrateround.Value = dt.Rows(0)("HON_INVENTORYDECIMAL")
                 LoadRights()
-                CheckParameter()  '--> CHECK PARAMETER START
+                CheckParameter()
                 FillRepeater()
                 FillRepeaterpurchase()
 
@@ -246,13 +246,11 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                     Dim ctlFooter As Control
                     ctlFooter = RptPurchase.Controls(RptPurchase.Controls.Count - 1).Controls(0)
 
-                    ''SECOND COMMAND START
                     If Not (dt.Select("SLno='" & CType(ctlFooter.FindControl("hidFootItemSlno"), Web.UI.HtmlControls.HtmlInputHidden).Value & "'").Count = 0) And hdnMode.Value = "E" Then
                         hdnMode.Value = ""
                         drow = dt.Select("SLno='" & CType(ctlFooter.FindControl("hidFootItemSlno"), Web.UI.HtmlControls.HtmlInputHidden).Value & "'").FirstOrDefault
                         drow("EditMode") = 1
 
-                        'SECOND COMMAND END
 
                     ElseIf (dt.Select("SU_CODE='" & CType(ctlFooter.FindControl("txtITEMhideList"), Web.UI.HtmlControls.HtmlInputHidden).Value & "'").Count = 0) Then
                         drow = dt.NewRow
@@ -383,7 +381,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                             CType(ctlFooter.FindControl("txtORN_MANUAL"), Web.UI.WebControls.TextBox).Focus()
 
                             If (dt.Select("SU_CODE='" & CType(ctlFooter.FindControl("txtITEMhideList"), Web.UI.HtmlControls.HtmlInputHidden).Value & "'").Count = 0) Then
-                                'CODE START
                                 CType(ctlFooter.FindControl("txtmcc_alias"), Web.UI.WebControls.TextBox).Text = CType(RptPurchase.Items(L).FindControl("hidCategory"), Web.UI.HtmlControls.HtmlInputHidden).Value
                                 CType(ctlFooter.FindControl("txtitc_desc"), Web.UI.WebControls.TextBox).Text = CType(RptPurchase.Items(L).FindControl("hidMedicine"), Web.UI.HtmlControls.HtmlInputHidden).Value
                                 CType(ctlFooter.FindControl("txtor_Date"), Web.UI.WebControls.TextBox).Text = CType(RptPurchase.Items(L).FindControl("hidDate"), Web.UI.HtmlControls.HtmlInputHidden).Value
@@ -836,7 +833,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
     End Sub
 
     Protected Sub btnDelete_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.ServerClick
-        'LOADING DATA GRID Table Start
 
         Dim dt As New DataTable
         Dim drow As DataRow
