@@ -29,11 +29,11 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         __ctrl = New System.Web.UI.DataBoundLiteralControl(5, 4)
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
-        __ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td style=""width: 10%;"" title='")
-        __ctrl.SetStaticString(2, "'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    class=""highlightTR2"" data-slno='")
-        __ctrl.SetStaticString(3, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    <div class=""overflowEllipsis"">" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        ")
-        __ctrl.SetStaticString(4, "</div>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                    ")
+        __ctrl.SetStaticString(1, vbCrLf & "                                </td>" & vbCrLf & "                                <td style=""width: 10%;"" title='")
+        __ctrl.SetStaticString(2, "'" & vbCrLf & "                                    class=""highlightTR2"" data-slno='")
+        __ctrl.SetStaticString(3, "'>" & vbCrLf & "                                    <div class=""overflowEllipsis"">" & vbCrLf & "                                        ")
+        __ctrl.SetStaticString(4, "</div>" & vbCrLf & "                                    ")
 
         AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control41)
 
@@ -534,9 +534,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         __ctrl = New System.Web.UI.DataBoundLiteralControl(3, 2)
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td style=""width: 10%;"" class=""highlightTR2"" data-slno='")
-        __ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
-        __ctrl.SetStaticString(2, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td style=""width: 10%;"" class=""highlightTR2"" data-slno='")
+        __ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
+        __ctrl.SetStaticString(2, vbCrLf & "                                    ")
 
         AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control57)
 
@@ -597,9 +597,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         __ctrl = New System.Web.UI.DataBoundLiteralControl(3, 2)
         __ctrl.TemplateControl = Me
 
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td style=""text-align: right; width: 8%;"" class=""highlightTR2"" data-slno='")
-        __ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
-        __ctrl.SetStaticString(2, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td style=""text-align: right; width: 8%;"" class=""highlightTR2"" data-slno='")
+        __ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
+        __ctrl.SetStaticString(2, vbCrLf & "                                    ")
 
         AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control59)
 

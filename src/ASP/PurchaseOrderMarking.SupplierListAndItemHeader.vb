@@ -27,9 +27,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		' opens as data-slno='1'> and then shows 250.
 		Dim ctrl As New System.Web.UI.DataBoundLiteralControl(3, 2)
 		ctrl.TemplateControl = Me
-		ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td class=""highlightTR"" style=""text-align: right; font-size: 12px; height: 20px;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    padding-right: 20px;"" data-slno='")
-		ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
-		ctrl.SetStaticString(2, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+		ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td class=""highlightTR"" style=""text-align: right; font-size: 12px; height: 20px;" & vbCrLf & "                                    padding-right: 20px;"" data-slno='")
+		ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
+		ctrl.SetStaticString(2, vbCrLf & "                                    ")
 		AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control19)
 		Return ctrl
 	End Function
@@ -71,9 +71,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 	Private Function __BuildControl__control21() As System.Web.UI.DataBoundLiteralControl
 		Dim ctrl As New System.Web.UI.DataBoundLiteralControl(3, 2)
 		ctrl.TemplateControl = Me
-		ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td class=""highlightTR"" style=""text-align: left; font-size: 12px; height: 20px;""" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    data-slno='")
-		ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
-		ctrl.SetStaticString(2, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+		ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td class=""highlightTR"" style=""text-align: left; font-size: 12px; height: 20px;""" & vbCrLf & "                                    data-slno='")
+		ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
+		ctrl.SetStaticString(2, vbCrLf & "                                    ")
 		AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control21)
 		Return ctrl
 	End Function
@@ -164,8 +164,8 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 	Private Function __BuildControl__control28() As System.Web.UI.DataBoundLiteralControl
 		Dim ctrl As New System.Web.UI.DataBoundLiteralControl(2, 1)
 		ctrl.TemplateControl = Me
-		ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td data-slno='")
-		ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+		ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td data-slno='")
+		ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
 		AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control28)
 		Return ctrl
 	End Function
@@ -210,15 +210,15 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		' carry this row's supplier code.
 		Dim ctrl As New System.Web.UI.DataBoundLiteralControl(5, 4)
 		ctrl.TemplateControl = Me
-		ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td data-slno='")
-		ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    <img src=""../img/view.png"" alt="""" title=""Add Purchase Order"" id=""btnremarks"" style=""float: left;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        cursor: default; padding: 0.1em;"" data-sucode='")
-		ctrl.SetStaticString(2, "'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        class=""NewButton"" />" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td data-slno='")
+		ctrl.SetStaticString(0, vbCrLf & "                                    " & vbCrLf & "                                </td>" & vbCrLf & "                                " & vbCrLf & "                                <td data-slno='")
+		ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    <img src=""../img/view.png"" alt="""" title=""Add Purchase Order"" id=""btnremarks"" style=""float: left;" & vbCrLf & "                                        cursor: default; padding: 0.1em;"" data-sucode='")
+		ctrl.SetStaticString(2, "'" & vbCrLf & "                                        class=""NewButton"" />" & vbCrLf & "                                </td>" & vbCrLf & "                                <td data-slno='")
 		' The print image starts with display: none. It stays hidden until client script shows it,
 		' so it cannot be clicked before that.
-		ctrl.SetStaticString(3, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    <img src=""../Img/print.png"" alt="""" title=""Print"" id=""imgprint"" style=""float: left;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        display: none; cursor: default;"" data-sucode='")
+		ctrl.SetStaticString(3, "'>" & vbCrLf & "                                    <img src=""../Img/print.png"" alt="""" title=""Print"" id=""imgprint"" style=""float: left;" & vbCrLf & "                                        display: none; cursor: default;"" data-sucode='")
 		' This string closes the row's table row. The matching opening tag comes before the first
 		' literal of the item template.
-		ctrl.SetStaticString(4, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </tr>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        ")
+		ctrl.SetStaticString(4, "'>" & vbCrLf & "                                </td>" & vbCrLf & "                            </tr>" & vbCrLf & "                        ")
 		AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control30)
 		Return ctrl
 	End Function
@@ -273,27 +273,27 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		Dim hdnvalidupto1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
 		hdnvalidupto1 = Me.__BuildControl__control22
 		parser.AddParsedSubObject(hdnvalidupto1)
-		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
+		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
 
 		Dim hiddelivery1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
 		hiddelivery1 = Me.__BuildControl__control23
 		parser.AddParsedSubObject(hiddelivery1)
-		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
+		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
 
 		Dim hiddeldate1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
 		hiddeldate1 = Me.__BuildControl__control24
 		parser.AddParsedSubObject(hiddeldate1)
-		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
+		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
 
 		Dim hidpayment1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
 		hidpayment1 = Me.__BuildControl__control25
 		parser.AddParsedSubObject(hidpayment1)
-		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
+		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
 
 		Dim hidremark1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
 		hidremark1 = Me.__BuildControl__control26
 		parser.AddParsedSubObject(hidremark1)
-		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    "))
+		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
 
 		Dim hiddespatch1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
 		hiddespatch1 = Me.__BuildControl__control27
@@ -318,7 +318,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
 		' The footer closes the tbody and table elements, so the header template must open them.
 		' Changing one template without the other leaves the table unbalanced.
-		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </tbody> </table>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        "))
+		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                            </tbody> </table>" & vbCrLf & "                        "))
 	End Sub
 
 	'''<summary>
@@ -352,11 +352,11 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		ctrl.TemplateControl = Me
 		ctrl.Attributes("class") = "SelectAll"
 		ctrl.ID = "divpurchasemain"
-		ctrl.Attributes("style") = "padding: 6px; background-color: rgb(17, 169, 228);" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            float: left; margin-top: 2px; font-size: 14px; font-weight: bold;"
+		ctrl.Attributes("style") = "padding: 6px; background-color: rgb(17, 169, 228);" & vbCrLf & "                            float: left; margin-top: 2px; font-size: 14px; font-weight: bold;"
 		Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
 		' This caption heads the last-purchase list and renders as static text inside
 		' divpurchasemain.
-		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            Last Purchase" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        "))
+		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                            Last Purchase" & vbCrLf & "                        "))
 		Return ctrl
 	End Function
 
@@ -421,9 +421,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		ctrl.TemplateControl = Me
 		' The same row number goes on the table row and on its first cell, so script can match a
 		' cell to its row by data-slno.
-		ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            <tr class=""TableData"" style=""cursor: pointer;"" data-slno='")
-		ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td class=""highlightTR2"" data-slno='")
-		ctrl.SetStaticString(2, "' style=""width: 1em;"">" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+		ctrl.SetStaticString(0, vbCrLf & "                            <tr class=""TableData"" style=""cursor: pointer;"" data-slno='")
+		ctrl.SetStaticString(1, "'>" & vbCrLf & "                                <td class=""highlightTR2"" data-slno='")
+		ctrl.SetStaticString(2, "' style=""width: 1em;"">" & vbCrLf & "                                    ")
 		AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control35)
 		Return ctrl
 	End Function
@@ -456,7 +456,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		' The input stays focusable because it is shrunk and made transparent rather than hidden
 		' with display: none, which would stop it taking focus. Its onkeyup handler uses that
 		' focus for keyboard movement between rows.
-		ctrl.Attributes("style") = "width: 1px; border: 0px none; text-indent: -9999em;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        background-color: transparent;"
+		ctrl.Attributes("style") = "width: 1px; border: 0px none; text-indent: -9999em;" & vbCrLf & "                                        background-color: transparent;"
 		Return ctrl
 	End Function
 
@@ -464,9 +464,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 	Private Function __BuildControl__control37() As System.Web.UI.DataBoundLiteralControl
 		Dim ctrl As New System.Web.UI.DataBoundLiteralControl(3, 2)
 		ctrl.TemplateControl = Me
-		ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td style=""text-align: left; width: 2%;"" class=""highlightTR2"" data-slno='")
-		ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
-		ctrl.SetStaticString(2, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+		ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td style=""text-align: left; width: 2%;"" class=""highlightTR2"" data-slno='")
+		ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
+		ctrl.SetStaticString(2, vbCrLf & "                                    ")
 		AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control37)
 		Return ctrl
 	End Function
@@ -509,8 +509,8 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 	Private Function __BuildControl__control39() As System.Web.UI.DataBoundLiteralControl
 		Dim ctrl As New System.Web.UI.DataBoundLiteralControl(2, 1)
 		ctrl.TemplateControl = Me
-		ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                <td style=""width: 10%;"" class=""highlightTR2"" data-slno='")
-		ctrl.SetStaticString(1, "'>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                    ")
+		ctrl.SetStaticString(0, vbCrLf & "                                </td>" & vbCrLf & "                                <td style=""width: 10%;"" class=""highlightTR2"" data-slno='")
+		ctrl.SetStaticString(1, "'>" & vbCrLf & "                                    ")
 		AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control39)
 		Return ctrl
 	End Function
