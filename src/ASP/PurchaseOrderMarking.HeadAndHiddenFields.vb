@@ -48,7 +48,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
     Private Function __BuildControl__control2() As Global.System.Web.UI.HtmlControls.HtmlTitle
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlTitle
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlTitle()
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("Purchase Order Marking"))
         Return __ctrl
     End Function
@@ -141,7 +141,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim __ctrl1 As Global.System.Web.UI.HtmlControls.HtmlTitle = Me.__BuildControl__control2()
         Dim __ctrl2 As Global.System.Web.UI.HtmlControls.HtmlMeta
         Dim __ctrl3, __ctrl4, __ctrl5, __ctrl6, __ctrl7, __ctrl8, __ctrl9 As Global.System.Web.UI.HtmlControls.HtmlLink
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(__ctrl1)
         __ctrl2 = Me.__BuildControl__control3()
         __parser.AddParsedSubObject(__ctrl2)
@@ -194,7 +194,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control11(ByVal __ctrl As System.Web.UI.Control)
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "            <div class=""divLoadStatus"" style=""top: 40px"">" & vbCrLf & "                Working...Please Wait...</div>" & vbCrLf & "        "))
     End Sub
 
@@ -422,7 +422,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control13(ByVal __ctrl As System.Web.UI.Control)
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(32049, 1890, True))
     End Sub
 
@@ -489,7 +489,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         target.SetDataBoundString(2, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(Container.DataItem("suc_name"), System.Globalization.CultureInfo.CurrentCulture)))
         target.SetDataBoundString(3, System.Convert.ToString(Container.DataItem("su_code"), System.Globalization.CultureInfo.CurrentCulture))
         target.SetDataBoundString(4, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(5, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(StrConv(CStr(Container.DataItem("suc_name")), VbStrConv.ProperCase, 0), System.Globalization.CultureInfo.CurrentCulture)))
+        target.SetDataBoundString(5, System.Web.HttpUtility.HtmlEncode(StrConv(CStr(Container.DataItem("suc_name")), VbStrConv.ProperCase, 0)))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>

@@ -50,9 +50,9 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         __ctrl = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         __ctrl.SetDataBoundString(0, Convert.ToString(Container.DataItem("mcc_alias"), System.Globalization.CultureInfo.CurrentCulture))
-        __ctrl.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(Convert.ToString(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase), System.Globalization.CultureInfo.CurrentCulture)))
+        __ctrl.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase)))
         __ctrl.SetDataBoundString(2, Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        __ctrl.SetDataBoundString(3, System.Web.HttpUtility.HtmlEncode(Convert.ToString(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase), System.Globalization.CultureInfo.CurrentCulture)))
+        __ctrl.SetDataBoundString(3, System.Web.HttpUtility.HtmlEncode(StrConv(CStr(Container.DataItem("itc_desc")), VbStrConv.ProperCase)))
     End Sub
 
     '''<summary>
@@ -426,7 +426,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
         target = CType(sender, System.Web.UI.HtmlControls.HtmlInputHidden)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        target.Value = Convert.ToString(FormatNumber(CDbl(Container.DataItem("itn_mrp")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = FormatNumber(CDbl(Container.DataItem("itn_mrp")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False)
     End Sub
 
     '''<summary>
@@ -457,7 +457,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
         target = CType(sender, System.Web.UI.HtmlControls.HtmlInputHidden)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        target.Value = Convert.ToString(FormatNumber(CDbl(Container.DataItem("itn_originalmrp")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = FormatNumber(CDbl(Container.DataItem("itn_originalmrp")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False)
     End Sub
 
     '''<summary>

@@ -32,7 +32,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         ' non-numeric value, which gives a whole number. TriState.False turns off digit grouping,
         ' so 1234.5 at 2 places shows as "1234.50" with no thousands separator. A null ORN_PHQOH
         ' makes CDbl throw, so the column must hold a number.
-        target.SetDataBoundString(1, System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("ORN_PHQOH")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, FormatNumber(CDbl(Container.DataItem("ORN_PHQOH")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False))
     End Sub
 
     Private Function __BuildControl__control60() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -85,7 +85,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         target = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         target.SetDataBoundString(0, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(1, System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("ORN_QOH")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, FormatNumber(CDbl(Container.DataItem("ORN_QOH")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False))
     End Sub
 
     Private Function __BuildControl__control62() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -129,7 +129,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         target = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         target.SetDataBoundString(0, System.Convert.ToString(Container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(1, System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("ORN_REORDER")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, FormatNumber(CDbl(Container.DataItem("ORN_REORDER")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False))
     End Sub
 
     Private Function __BuildControl__control64() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -201,7 +201,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim target As System.Web.UI.HtmlControls.HtmlInputText
         target = CType(sender, System.Web.UI.HtmlControls.HtmlInputText)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        target.Value = System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("ORN_MANUAL")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = FormatNumber(CDbl(Container.DataItem("ORN_MANUAL")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False)
     End Sub
 
     Private Function __BuildControl__control67() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -265,7 +265,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         target = CType(sender, System.Web.UI.HtmlControls.HtmlInputText)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         ' A null ORN_FREE makes CDbl throw, as with the other rounded columns.
-        target.Value = System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("ORN_FREE")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = FormatNumber(CDbl(Container.DataItem("ORN_FREE")), CInt(Val(hidHospitalRateRound.Value)), , , TriState.False)
     End Sub
 
     Private Function __BuildControl__control70() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -329,7 +329,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
         ' The rate is rounded with hidrateround, not hidHospitalRateRound, so rates and quantities
         ' can show different numbers of decimals. Val gives 0 places when the field is empty.
-        target.Value = System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("pdN_RATE")), CInt(Val(hidrateround.Value)), , , TriState.False), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = FormatNumber(CDbl(Container.DataItem("pdN_RATE")), CInt(Val(hidrateround.Value)), , , TriState.False)
     End Sub
 
     Private Function __BuildControl__control73() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -351,7 +351,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         Dim target As System.Web.UI.HtmlControls.HtmlInputHidden
         target = CType(sender, System.Web.UI.HtmlControls.HtmlInputHidden)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        target.Value = System.Convert.ToString(FormatNumber(CDbl(Container.DataItem("pdN_RATE")), CInt(Val(hidrateround.Value)), , , TriState.False), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = FormatNumber(CDbl(Container.DataItem("pdN_RATE")), CInt(Val(hidrateround.Value)), , , TriState.False)
     End Sub
 
     ''' <summary>

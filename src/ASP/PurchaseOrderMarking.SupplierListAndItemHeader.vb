@@ -240,7 +240,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		' The order of AddParsedSubObject calls is the render order. Each literal closes the
 		' previous cell and opens the next, so moving or dropping one control breaks the row's
 		' table markup.
-		Dim parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+		Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
 
 		Dim text1 As Global.System.Web.UI.DataBoundLiteralControl
 		text1 = Me.__BuildControl__control15
@@ -314,7 +314,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
 	<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
 	Private Sub __BuildControl__control31(ByVal __ctrl As Global.System.Web.UI.Control)
-		Dim parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+		Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
 
 		' The footer closes the tbody and table elements, so the header template must open them.
 		' Changing one template without the other leaves the table unbalanced.
@@ -353,7 +353,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		ctrl.Attributes("class") = "SelectAll"
 		ctrl.ID = "divpurchasemain"
 		ctrl.Attributes("style") = "padding: 6px; background-color: rgb(17, 169, 228);" & vbCrLf & "                            float: left; margin-top: 2px; font-size: 14px; font-weight: bold;"
-		Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+		Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
 		' This caption heads the last-purchase list and renders as static text inside
 		' divpurchasemain.
 		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                            Last Purchase" & vbCrLf & "                        "))
@@ -401,7 +401,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 	'''</summary>
 	<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
 	Private Sub __BuildControl__control32(ByVal __ctrl As Global.System.Web.UI.Control)
-		Dim parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+		Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
 
 		' The two resource chunks are contiguous: 33939 + 2258 = 36197, which is where the second
 		' chunk starts. The offsets and lengths must match the embedded resource exactly, or the

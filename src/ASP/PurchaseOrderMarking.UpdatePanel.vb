@@ -28,14 +28,14 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         ' gives 0 places. CInt rounds, so "2.6" gives 3. TriState.False turns off digit grouping:
         ' 1234.5 with "2" renders as "1234.50", not "1,234.50". CDbl throws if the column holds
         ' DBNull.
-        target.SetDataBoundString(5, System.Convert.ToString(FormatNumber(CDbl(item.DataItem("rates")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(5, FormatNumber(CDbl(item.DataItem("rates")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False))
         ' Stock value, quantity and free quantity are rounded with hidHospitalRateRound. Rate and
         ' MRP are rounded with hidrateround, so the two fields must be filled before the repeater
         ' binds.
-        target.SetDataBoundString(6, System.Convert.ToString(FormatNumber(CDbl(item.DataItem("stkvalue")), CInt(Val(hidHospitalRateRound.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(7, System.Convert.ToString(FormatNumber(CDbl(item.DataItem("qty")), CInt(Val(hidHospitalRateRound.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(8, System.Convert.ToString(FormatNumber(CDbl(item.DataItem("free")), CInt(Val(hidHospitalRateRound.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(9, System.Convert.ToString(FormatNumber(CDbl(item.DataItem("itn_originalmrp")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(6, FormatNumber(CDbl(item.DataItem("stkvalue")), CInt(Val(hidHospitalRateRound.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False))
+        target.SetDataBoundString(7, FormatNumber(CDbl(item.DataItem("qty")), CInt(Val(hidHospitalRateRound.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False))
+        target.SetDataBoundString(8, FormatNumber(CDbl(item.DataItem("free")), CInt(Val(hidHospitalRateRound.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False))
+        target.SetDataBoundString(9, FormatNumber(CDbl(item.DataItem("itn_originalmrp")), CInt(Val(hidrateround.Value)), TriState.UseDefault, TriState.UseDefault, TriState.False))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -449,7 +449,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100px; height: 30px; float: right; margin-right: 1%;")
         ctrl.Text = "Refresh"
         ' Tab order position 14, which matters relative to the other controls that set TabIndex.
-        ctrl.TabIndex = CShort(14)
+        ctrl.TabIndex = 14
         ctrl.CssClass = "NewButton"
         Return ctrl
     End Function
