@@ -138,27 +138,16 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlHead("head")
         Me.Head1 = __ctrl
         __ctrl.ID = "Head1"
-        Dim __ctrl1 As Global.System.Web.UI.HtmlControls.HtmlTitle = Me.__BuildControl__control2()
-        Dim __ctrl2 As Global.System.Web.UI.HtmlControls.HtmlMeta
-        Dim __ctrl3, __ctrl4, __ctrl5, __ctrl6, __ctrl7, __ctrl8, __ctrl9 As Global.System.Web.UI.HtmlControls.HtmlLink
         Dim __parser As System.Web.UI.IParserAccessor = __ctrl
-        __parser.AddParsedSubObject(__ctrl1)
-        __ctrl2 = Me.__BuildControl__control3()
-        __parser.AddParsedSubObject(__ctrl2)
-        __ctrl3 = Me.__BuildControl__control4()
-        __parser.AddParsedSubObject(__ctrl3)
-        __ctrl4 = Me.__BuildControl__control5()
-        __parser.AddParsedSubObject(__ctrl4)
-        __ctrl5 = Me.__BuildControl__control6()
-        __parser.AddParsedSubObject(__ctrl5)
-        __ctrl6 = Me.__BuildControl__control7()
-        __parser.AddParsedSubObject(__ctrl6)
-        __ctrl7 = Me.__BuildControl__control8()
-        __parser.AddParsedSubObject(__ctrl7)
-        __ctrl8 = Me.__BuildControl__control9()
-        __parser.AddParsedSubObject(__ctrl8)
-        __ctrl9 = Me.__BuildControl__control10()
-        __parser.AddParsedSubObject(__ctrl9)
+        __parser.AddParsedSubObject(Me.__BuildControl__control2())
+        __parser.AddParsedSubObject(Me.__BuildControl__control3())
+        __parser.AddParsedSubObject(Me.__BuildControl__control4())
+        __parser.AddParsedSubObject(Me.__BuildControl__control5())
+        __parser.AddParsedSubObject(Me.__BuildControl__control6())
+        __parser.AddParsedSubObject(Me.__BuildControl__control7())
+        __parser.AddParsedSubObject(Me.__BuildControl__control8())
+        __parser.AddParsedSubObject(Me.__BuildControl__control9())
+        __parser.AddParsedSubObject(Me.__BuildControl__control10())
         __ctrl.SetRenderMethodDelegate(New System.Web.UI.RenderMethod(AddressOf Me.__RenderHead1))
         Return __ctrl
     End Function

@@ -242,74 +242,27 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		' table markup.
 		Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
 
-		Dim text1 As Global.System.Web.UI.DataBoundLiteralControl
-		text1 = Me.__BuildControl__control15
-		parser.AddParsedSubObject(text1)
-
-		Dim txtForFocus21 As Global.System.Web.UI.HtmlControls.HtmlInputText
-		txtForFocus21 = Me.__BuildControl__control16
-		parser.AddParsedSubObject(txtForFocus21)
-
-		Dim text2 As Global.System.Web.UI.DataBoundLiteralControl
-		text2 = Me.__BuildControl__control17
-		parser.AddParsedSubObject(text2)
-
-		Dim hdnamt1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hdnamt1 = Me.__BuildControl__control18
-		parser.AddParsedSubObject(hdnamt1)
-
-		Dim text3 As Global.System.Web.UI.DataBoundLiteralControl
-		text3 = Me.__BuildControl__control19
-		parser.AddParsedSubObject(text3)
-
-		Dim hdnamt2 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hdnamt2 = Me.__BuildControl__control20
-		parser.AddParsedSubObject(hdnamt2)
-
-		Dim text4 As Global.System.Web.UI.DataBoundLiteralControl
-		text4 = Me.__BuildControl__control21
-		parser.AddParsedSubObject(text4)
-
-		Dim hdnvalidupto1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hdnvalidupto1 = Me.__BuildControl__control22
-		parser.AddParsedSubObject(hdnvalidupto1)
+		parser.AddParsedSubObject(Me.__BuildControl__control15())
+		parser.AddParsedSubObject(Me.__BuildControl__control16())
+		parser.AddParsedSubObject(Me.__BuildControl__control17())
+		parser.AddParsedSubObject(Me.__BuildControl__control18())
+		parser.AddParsedSubObject(Me.__BuildControl__control19())
+		parser.AddParsedSubObject(Me.__BuildControl__control20())
+		parser.AddParsedSubObject(Me.__BuildControl__control21())
+		parser.AddParsedSubObject(Me.__BuildControl__control22())
 		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
-
-		Dim hiddelivery1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hiddelivery1 = Me.__BuildControl__control23
-		parser.AddParsedSubObject(hiddelivery1)
+		parser.AddParsedSubObject(Me.__BuildControl__control23())
 		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
-
-		Dim hiddeldate1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hiddeldate1 = Me.__BuildControl__control24
-		parser.AddParsedSubObject(hiddeldate1)
+		parser.AddParsedSubObject(Me.__BuildControl__control24())
 		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
-
-		Dim hidpayment1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hidpayment1 = Me.__BuildControl__control25
-		parser.AddParsedSubObject(hidpayment1)
+		parser.AddParsedSubObject(Me.__BuildControl__control25())
 		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
-
-		Dim hidremark1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hidremark1 = Me.__BuildControl__control26
-		parser.AddParsedSubObject(hidremark1)
+		parser.AddParsedSubObject(Me.__BuildControl__control26())
 		parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                    "))
-
-		Dim hiddespatch1 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-		hiddespatch1 = Me.__BuildControl__control27
-		parser.AddParsedSubObject(hiddespatch1)
-
-		Dim text5 As Global.System.Web.UI.DataBoundLiteralControl
-		text5 = Me.__BuildControl__control28
-		parser.AddParsedSubObject(text5)
-
-		Dim chkmark1 As Global.System.Web.UI.HtmlControls.HtmlInputCheckBox
-		chkmark1 = Me.__BuildControl__control29
-		parser.AddParsedSubObject(chkmark1)
-
-		Dim text6 As Global.System.Web.UI.DataBoundLiteralControl
-		text6 = Me.__BuildControl__control30
-		parser.AddParsedSubObject(text6)
+		parser.AddParsedSubObject(Me.__BuildControl__control27())
+		parser.AddParsedSubObject(Me.__BuildControl__control28())
+		parser.AddParsedSubObject(Me.__BuildControl__control29())
+		parser.AddParsedSubObject(Me.__BuildControl__control30())
 	End Sub
 
 	<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -407,9 +360,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 		' chunk starts. The offsets and lengths must match the embedded resource exactly, or the
 		' static markup around chkAll comes out cut or shifted.
 		parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(33939, 2258, True))
-		Dim chkAll1 As Global.System.Web.UI.WebControls.CheckBox
-		chkAll1 = Me.__BuildControl__control33
-		parser.AddParsedSubObject(chkAll1)
+		parser.AddParsedSubObject(Me.__BuildControl__control33())
 		' This chunk runs from 36197 to 36784 (36197 + 587), directly after the first one, so
 		' chkAll renders exactly between the two pieces of static markup.
 		parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(36197, 587, True))

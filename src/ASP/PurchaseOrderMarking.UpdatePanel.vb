@@ -40,9 +40,8 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control85(ByVal __ctrl As Control)
-        Dim literal As DataBoundLiteralControl = Me.__BuildControl__control86()
         Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
+        parser.AddParsedSubObject(Me.__BuildControl__control86())
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -75,15 +74,11 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
         ' The popup renders with display:none and stays invisible until its style is changed on
         ' the client. Its min-height keeps the frame visible even when the repeater has no rows.
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 80%; display: none; height: auto;" & vbCrLf & "                    min-height: 107px; overflow: auto; background-color: #ECEAEF; border: rgb(44, 88, 154) solid 1px;")
-        Dim purchaseheadControl As HtmlGenericControl
-        Dim rptlastThreePurchaseControl As Repeater
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    " & vbCrLf & "                    "))
-        purchaseheadControl = Me.__BuildControlpurchasehead()
-        parser.AddParsedSubObject(purchaseheadControl)
+        parser.AddParsedSubObject(Me.__BuildControlpurchasehead())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <div style=""color: Black; margin: 0px;"">" & vbCrLf & "                        "))
-        rptlastThreePurchaseControl = Me.__BuildControlRptlastThreePurchase()
-        parser.AddParsedSubObject(rptlastThreePurchaseControl)
+        parser.AddParsedSubObject(Me.__BuildControlRptlastThreePurchase())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    </div>" & vbCrLf & "                "))
         Return ctrl
     End Function
@@ -149,143 +144,81 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control12(ByVal __ctrl As Control)
-        Dim hdnpocslnoControl As HtmlInputHidden
-        Dim hididControl As HtmlInputHidden
-        Dim btndispControl As HtmlInputButton
-        Dim hidDeleteRowControl As HtmlInputHidden
-        Dim hidCancelRemarksControl As HtmlInputHidden
-        Dim hidQtyEditControl As HtmlInputHidden
-        Dim btnDeleteControl As HtmlInputButton
-        Dim btnpurchaseorderControl As HtmlInputButton
-        Dim btnconfirmorderControl As HtmlInputButton
-        Dim btndispmsgControl As HtmlInputButton
-        Dim rptListControl As Repeater
-        Dim hdnBulkgenControl As HtmlInputHidden
-        Dim divpurchasemainControl As HtmlGenericControl
-        Dim hdnModeControl As HtmlInputHidden
-        Dim rptPurchaseControl As Repeater
-        Dim divAddPurchaseOrderControl As HtmlGenericControl
-        Dim btnPopupControl As Button
-        Dim btnOkControl As Button
-        Dim lastThreePurchaseControl As HtmlGenericControl
-        Dim hdnvaliddateControl As HtmlInputHidden
-        Dim btndisppurchControl As HtmlInputButton
-        Dim hiditcodeControl As HtmlInputHidden
-        Dim hdnItemlimitControl As HtmlInputHidden
-        Dim hidmedicideControl As HtmlInputHidden
-        Dim hidsupplierControl As HtmlInputHidden
-        Dim hdnValiddaysControl As HtmlInputHidden
-        Dim hidHospitalRateRoundControl As HtmlInputHidden
-        Dim hidrateroundControl As HtmlInputHidden
-        Dim hdnslnoControl As HtmlInputHidden
-        Dim hdnHighlightSlnoControl As HtmlInputHidden
-        Dim hdnHighlightSlno2Control As HtmlInputHidden
         ' Children render in the order they are added here. The literal strings close div tags
         ' opened in earlier markup, so moving a control across one of them changes the nesting of
         ' the layout.
         Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnpocslnoControl = Me.__BuildControlhdnpocslno()
-        parser.AddParsedSubObject(hdnpocslnoControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdnpocslno())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnBulkgenControl = Me.__BuildControlhdn_bulkgen()
-        parser.AddParsedSubObject(hdnBulkgenControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdn_bulkgen())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnItemlimitControl = Me.__BuildControlhdn_itemlimit()
-        parser.AddParsedSubObject(hdnItemlimitControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdn_itemlimit())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnValiddaysControl = Me.__BuildControlhdn_validdays()
-        parser.AddParsedSubObject(hdnValiddaysControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdn_validdays())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hidHospitalRateRoundControl = Me.__BuildControlhidHospitalRateRound()
-        parser.AddParsedSubObject(hidHospitalRateRoundControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidHospitalRateRound())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hidrateroundControl = Me.__BuildControlhidrateround()
-        parser.AddParsedSubObject(hidrateroundControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidrateround())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnslnoControl = Me.__BuildControlhdnslno()
-        parser.AddParsedSubObject(hdnslnoControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdnslno())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnHighlightSlnoControl = Me.__BuildControlhdnHighlightSlno()
-        parser.AddParsedSubObject(hdnHighlightSlnoControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdnHighlightSlno())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnHighlightSlno2Control = Me.__BuildControlhdnHighlightSlno2()
-        parser.AddParsedSubObject(hdnHighlightSlno2Control)
+        parser.AddParsedSubObject(Me.__BuildControlhdnHighlightSlno2())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hididControl = Me.__BuildControlhidid()
-        parser.AddParsedSubObject(hididControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidid())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        btndispControl = Me.__BuildControlbtndisp()
-        parser.AddParsedSubObject(btndispControl)
+        parser.AddParsedSubObject(Me.__BuildControlbtndisp())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hidDeleteRowControl = Me.__BuildControlhidDeleteRow()
-        parser.AddParsedSubObject(hidDeleteRowControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidDeleteRow())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hidCancelRemarksControl = Me.__BuildControlhidCancelRemarks()
-        parser.AddParsedSubObject(hidCancelRemarksControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidCancelRemarks())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hidQtyEditControl = Me.__BuildControlhidQtyEdit()
-        parser.AddParsedSubObject(hidQtyEditControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidQtyEdit())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        btnDeleteControl = Me.__BuildControlbtnDelete()
-        parser.AddParsedSubObject(btnDeleteControl)
+        parser.AddParsedSubObject(Me.__BuildControlbtnDelete())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        btnpurchaseorderControl = Me.__BuildControlbtnpurchaseorder()
-        parser.AddParsedSubObject(btnpurchaseorderControl)
+        parser.AddParsedSubObject(Me.__BuildControlbtnpurchaseorder())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        btnconfirmorderControl = Me.__BuildControlbtnconfirmorder()
-        parser.AddParsedSubObject(btnconfirmorderControl)
+        parser.AddParsedSubObject(Me.__BuildControlbtnconfirmorder())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        btndispmsgControl = Me.__BuildControlbtndispmsg()
-        parser.AddParsedSubObject(btndispmsgControl)
+        parser.AddParsedSubObject(Me.__BuildControlbtndispmsg())
         ' The static markup between btndispmsg and rptList comes from the page's resource block
         ' rather than an inline string. It opens the container that the "</div>" at the start of
         ' the next literal closes.
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(41597, 485, True))
-        rptListControl = Me.__BuildControlrptList()
-        parser.AddParsedSubObject(rptListControl)
+        parser.AddParsedSubObject(Me.__BuildControlrptList())
         ' The first "</div>" closes the container opened just above rptList. Keep this string and
         ' that markup in step.
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                <div class=""Clear"">" & vbCrLf & "                </div>" & vbCrLf & "                <div id=""div3"" style=""height: 40%;"">" & vbCrLf & "                    <div id=""tblheader2"" class=""TableHead2"" style=""height: 2.3em;"">" & vbCrLf & "                        "))
-        divpurchasemainControl = Me.__BuildControldivpurchasemain()
-        parser.AddParsedSubObject(divpurchasemainControl)
+        parser.AddParsedSubObject(Me.__BuildControldivpurchasemain())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    </div>" & vbCrLf & "                    "))
-        hdnModeControl = Me.__BuildControlhdnMode()
-        parser.AddParsedSubObject(hdnModeControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdnMode())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-        rptPurchaseControl = Me.__BuildControlRptPurchase()
-        parser.AddParsedSubObject(rptPurchaseControl)
+        parser.AddParsedSubObject(Me.__BuildControlRptPurchase())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                "))
-        divAddPurchaseOrderControl = Me.__BuildControldivAddPurchaseOrder()
-        parser.AddParsedSubObject(divAddPurchaseOrderControl)
+        parser.AddParsedSubObject(Me.__BuildControldivAddPurchaseOrder())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                "))
-        btnPopupControl = Me.__BuildControlBTNpopup()
-        parser.AddParsedSubObject(btnPopupControl)
+        parser.AddParsedSubObject(Me.__BuildControlBTNpopup())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        btnOkControl = Me.__BuildControlBTNOK()
-        parser.AddParsedSubObject(btnOkControl)
+        parser.AddParsedSubObject(Me.__BuildControlBTNOK())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                "))
         ' The last-three-purchase popup sits inside UpdatePanel1's template, so every async
         ' postback from the triggers re-renders it along with the order grid.
-        lastThreePurchaseControl = Me.__BuildControllastThreePurchase()
-        parser.AddParsedSubObject(lastThreePurchaseControl)
+        parser.AddParsedSubObject(Me.__BuildControllastThreePurchase())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hdnvaliddateControl = Me.__BuildControlhdnvaliddate()
-        parser.AddParsedSubObject(hdnvaliddateControl)
+        parser.AddParsedSubObject(Me.__BuildControlhdnvaliddate())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
         ' btndisppurch is hidden by style, so users cannot click it. Its ServerClick is still an
         ' async trigger of UpdatePanel1, and it is the postback that refreshes the purchase popup.
-        btndisppurchControl = Me.__BuildControlbtndisppurch()
-        parser.AddParsedSubObject(btndisppurchControl)
+        parser.AddParsedSubObject(Me.__BuildControlbtndisppurch())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hiditcodeControl = Me.__BuildControlhiditcode()
-        parser.AddParsedSubObject(hiditcodeControl)
+        parser.AddParsedSubObject(Me.__BuildControlhiditcode())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hidmedicideControl = Me.__BuildControlhidmedicide()
-        parser.AddParsedSubObject(hidmedicideControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidmedicide())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        hidsupplierControl = Me.__BuildControlhidsupplier()
-        parser.AddParsedSubObject(hidsupplierControl)
+        parser.AddParsedSubObject(Me.__BuildControlhidsupplier())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
     End Sub
 
