@@ -101,7 +101,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
         DtDetails = New DataTable
         Dim LaundryParameter As String = ""
         Dim transferid As String = ""
-        Dim drowCase As DataRow
         Dim SlNoCount As Integer = 0
         Dim SlNo As Integer = 0
         Try
@@ -118,9 +117,7 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                 DtDetails.Columns.Add("SaveMode")
 
                 For SlNoCount = 0 To DtDetails.Rows.Count - 1
-                    drowCase = DtDetails.NewRow
                     SlNo = SlNo + 1
-                    drowCase("SlNo") = SlNo
                     DtDetails.Rows(SlNoCount)("slno") = SlNo
                     DtDetails.Rows(SlNoCount)("EditMode") = 0
                     DtDetails.Rows(SlNoCount)("RemoveMode") = 0
@@ -153,14 +150,10 @@ Partial Class PharmacyStore_PurchaseOrderMarking
             Dim dt As New System.Data.DataTable
             Dim drow As DataRow
             Dim SlNo As Integer = 0
-            Dim SlNoCount As Integer = 0
             Dim i As Integer
-            Dim TxIno As String
             Dim J As Integer
-            Dim canceltype As String
             Dim BLLLaundry As LaundryBLL
             Dim L As Integer
-            Dim chked As Boolean = False
             Dim genFun As New GenFunction
             'ADDING COLOMNS
             dt.Columns.Add("SLno")
@@ -234,7 +227,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                         drow("RemoveMode") = CType(rptInnerData.Items(i).FindControl("hidRemove"), Web.UI.HtmlControls.HtmlInputHidden).Value
                         drow("Remarks") = CType(rptInnerData.Items(i).FindControl("hidCanRemarks"), Web.UI.HtmlControls.HtmlInputHidden).Value
                         drow("SaveMode") = CType(rptInnerData.Items(i).FindControl("hidSaved"), Web.UI.HtmlControls.HtmlInputHidden).Value
-                        SlNoCount = drow("SLno")
 
                         dt.Rows.Add(drow)
 
@@ -289,7 +281,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                     drow("itn_pack") = CType(ctlFooter.FindControl("txthid_itnpack"), Web.UI.HtmlControls.HtmlInputHidden).Value
                     drow("itn_originalmrp") = CType(ctlFooter.FindControl("txthid_orgmrp"), Web.UI.HtmlControls.HtmlInputHidden).Value
 
-                    SlNoCount = drow("SLno")
                     'Check Whether Already Added 
                     If dt.Select("SU_CODE='" & CType(ctlFooter.FindControl("txtITEMhideList"), Web.UI.HtmlControls.HtmlInputHidden).Value & "'").Count = 0 Then
                         dt.Rows.Add(drow)
@@ -344,7 +335,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
                         drow("EditMode") = CType(rptInnerData.Items(J).FindControl("hidEdit"), Web.UI.HtmlControls.HtmlInputHidden).Value
                         drow("SaveMode") = CType(rptInnerData.Items(J).FindControl("hidSaved"), Web.UI.HtmlControls.HtmlInputHidden).Value
 
-                        TxIno = CType(rptInnerData.Items(J).FindControl("hidSLno"), Web.UI.HtmlControls.HtmlInputHidden).Value
                         CType(rptInnerData.Items(J).FindControl("hidSaved"), Web.UI.HtmlControls.HtmlInputHidden).Value = 0
 
                         If e.CommandArgument = CType(rptInnerData.Items(J).FindControl("hidSLno"), Web.UI.HtmlControls.HtmlInputHidden).Value Then
@@ -494,14 +484,10 @@ Partial Class PharmacyStore_PurchaseOrderMarking
         Dim Itemstate As Boolean
         Dim icount As Integer = 0
 
-        Dim Cpydate As Date
         Dim currentDate As Date
-        Dim Codeitm As String
         Dim Codeitmas As String
-        Dim ItemList As List(Of String)
         Dim tempitem As String = ""
         Codeitmas = ""
-        ItemList = New List(Of String)
         Dim PoValidupto As Date
         Try
 
@@ -625,7 +611,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
 
                         ItemCancel.IN_NO = CType(rptPurchaseInner.Items(i).FindControl("hidinno"), Web.UI.HtmlControls.HtmlInputHidden).Value
                         ItemCancel.INC_SLNO = CType(rptPurchaseInner.Items(i).FindControl("hid_incslno"), Web.UI.HtmlControls.HtmlInputHidden).Value
-                        Dim issueqty As String = CType(rptPurchaseInner.Items(i).FindControl("hid_itnslno"), Web.UI.HtmlControls.HtmlInputHidden).Value
                         ItemCancel.ITN_SLNO = Val(CType(rptPurchaseInner.Items(i).FindControl("hid_itnslno"), Web.UI.HtmlControls.HtmlInputHidden).Value)
                         ItemCancel.PDN_RATE = CType(rptPurchaseInner.Items(i).FindControl("hidrate"), Web.UI.HtmlControls.HtmlInputHidden).Value
                         ItemCancel.ORN_MANUAL = CType(rptPurchaseInner.Items(i).FindControl("hidmanual"), Web.UI.HtmlControls.HtmlInputHidden).Value
@@ -837,13 +822,8 @@ Partial Class PharmacyStore_PurchaseOrderMarking
         Dim dt As New DataTable
         Dim drow As DataRow
         Dim SlNo As Integer = 0
-        Dim SlNoCount As Integer = 0
-        Dim TxIno As String
         Dim J As Integer
-        Dim canceltype As String
-        Dim BLLLaundry As LaundryBLL
 
-        Dim chked As Boolean = False
         Dim genFun As New GenFunction
         'ADDING COLOMNS
         dt.Columns.Add("SLno")
@@ -916,9 +896,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
             drow("SaveMode") = CType(rptInnerData.Items(J).FindControl("hidSaved"), Web.UI.HtmlControls.HtmlInputHidden).Value
 
 
-            TxIno = CType(rptInnerData.Items(J).FindControl("hidSLno"), Web.UI.HtmlControls.HtmlInputHidden).Value
-
-
             CType(rptInnerData.Items(J).FindControl("hidSaved"), Web.UI.HtmlControls.HtmlInputHidden).Value = 0
 
             If hidDeleteRow.Value = CType(rptInnerData.Items(J).FindControl("hidSLno"), Web.UI.HtmlControls.HtmlInputHidden).Value Then
@@ -950,8 +927,6 @@ Partial Class PharmacyStore_PurchaseOrderMarking
         Dim ItemType As String = "PS"
 
 
-        Dim sbr As New System.Text.StringBuilder
-        Dim strquery As String = ""
         UserMenuDT = MenuBLL.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), ItemType, "S", "")
 
         If UserMenuDT.Rows.Count > 0 Then
