@@ -42,11 +42,11 @@ Partial Class PharmacyStore_PurchaseOrderMarking
     Private Sub CheckParameter()
         Dim dt As New DataTable
         Dim PharmacyBLL As New PharmacyStoreBLL
-        Dim LaundryParameter As String = ""
+        Dim StoreCounter As String = ""
         Dim objGenFun As New GenFunction
         Try
-            LaundryParameter = Session("StoreCounter")
-            dt = PharmacyBLL.LoadParamforpurchaseordermarking(LaundryParameter)
+            StoreCounter = Session("StoreCounter")
+            dt = PharmacyBLL.LoadParamforpurchaseordermarking(StoreCounter)
             If dt.Rows.Count > 0 Then
                 hdn_bulkgen.Value = IIf(IsDBNull(dt.Rows(0)("PSC_PO_BULKGENERATION")), "", dt.Rows(0)("PSC_PO_BULKGENERATION"))
                 hdn_itemlimit.Value = IIf(IsDBNull(dt.Rows(0)("polimit")), "", dt.Rows(0)("polimit"))
@@ -60,10 +60,10 @@ Partial Class PharmacyStore_PurchaseOrderMarking
         Dim DtDetails As DataTable
         Dim BllCase As New PharmacyStoreBLL
         DtDetails = New DataTable
-        Dim LaundryParameter As String = ""
+        Dim StoreCounter As String = ""
         Try
-            LaundryParameter = Session("StoreCounter") ' Session Parameter 
-            DtDetails = BllCase.LoadSupplierDetailsforMarking(LaundryParameter)
+            StoreCounter = Session("StoreCounter") ' Session Parameter 
+            DtDetails = BllCase.LoadSupplierDetailsforMarking(StoreCounter)
 
             If DtDetails.Rows.Count > 0 Then
                 hdnslno.Value = DtDetails.Rows(0)("su_code")
@@ -99,14 +99,14 @@ Partial Class PharmacyStore_PurchaseOrderMarking
         Dim DtDetails As DataTable
         Dim BllCase As New PharmacyStoreBLL
         DtDetails = New DataTable
-        Dim LaundryParameter As String = ""
-        Dim transferid As String = ""
+        Dim StoreCounter As String = ""
+        Dim SupplierCode As String = ""
         Dim SlNoCount As Integer = 0
         Dim SlNo As Integer = 0
         Try
-            LaundryParameter = Session("StoreCounter") ' Session Parameter 
-            transferid = Trim(hdnslno.Value)
-            DtDetails = BllCase.LoadLastpurchases(transferid, LaundryParameter)
+            StoreCounter = Session("StoreCounter") ' Session Parameter 
+            SupplierCode = Trim(hdnslno.Value)
+            DtDetails = BllCase.LoadLastpurchases(SupplierCode, StoreCounter)
 
             If DtDetails.Rows.Count > 0 Then
                 'Added Columns 
