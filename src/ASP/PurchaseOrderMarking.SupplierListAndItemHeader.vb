@@ -350,7 +350,7 @@ Partial Public Class pharmacystore_purchaseordermarking_aspx
 	End Function
 
 	'''<summary>
-	'''__BuildControl__control32 builds the control Content.
+	'''__BuildControl__control32 builds RptPurchase's header, around chkAll.
 	'''</summary>
 	<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
 	Private Sub __BuildControl__control32(ByVal __ctrl As Global.System.Web.UI.Control)
